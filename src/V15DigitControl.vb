@@ -211,4 +211,20 @@ Public Class V15DigitControl
 
 
     End Sub
+
+    ''' <summary>
+    ''' This gives a short plain description of an error code that the library returns.
+    ''' </summary>
+    Private Function ShowError(ByVal iErr As V15NetError) As String
+        Select Case iErr
+            Case V15NetError.NOT_CONFIGURED : Return "The connection is not configured."
+            Case V15NetError.BAD_IP_ADDRESS : Return "The IP address is not valid."
+            Case V15NetError.NOT_CONNECTED : Return "Not connected to the sign."
+            Case V15NetError.OPEN_FAILED : Return "The port or socket could not be opened."
+            Case V15NetError.NO_ANSWER : Return "The sign did not answer in time."
+            Case V15NetError.LINK_CLOSED : Return "The connection was closed."
+            Case V15NetError.REFUSED : Return "The sign refused the command."
+            Case Else : Return iErr.ToString()
+        End Select
+    End Function
 End Class
