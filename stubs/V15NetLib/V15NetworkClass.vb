@@ -95,11 +95,11 @@ Public Class V15NetworkClass
     End Function
 
     Public Function MdcSendMessage(ByVal byAddress As Byte, ByVal sName As String, ByVal dtTime As Date, ByVal sText As String) As V15NetError
-        Return Send(byAddress, "S"c, Name(sName), oLatin1.GetBytes(dtTime.ToString("yyyyMMddHHmmss", Globalization.CultureInfo.InvariantCulture)), oLatin1.GetBytes(sText))
+        Return Send(byAddress, "S"c, NameBytes(sName), oLatin1.GetBytes(dtTime.ToString("yyyyMMddHHmmss", Globalization.CultureInfo.InvariantCulture)), oLatin1.GetBytes(sText))
     End Function
 
     Public Function MdcRunMessage(ByVal byAddress As Byte, ByVal sName As String, ByVal iValue As Integer, ByVal bFlag As Boolean) As V15NetError
-        Return Send(byAddress, "R"c, Name(sName), Number(iValue), New Byte() {If(bFlag, 1, 0)})
+        Return Send(byAddress, "R"c, NameBytes(sName), NumberBytes(iValue), New Byte() {If(bFlag, 1, 0)})
     End Function
 
     Public Function MdcBlankDisplay(ByVal byAddress As Byte) As V15NetError
@@ -111,7 +111,7 @@ Public Class V15NetworkClass
     End Function
 
     Public Function MdcSetDimming(ByVal byAddress As Byte, ByVal eType As DimmingType, ByVal iLevel As Integer) As V15NetError
-        Return Send(byAddress, "D"c, New Byte() {eType}, Number(iLevel))
+        Return Send(byAddress, "D"c, New Byte() {eType}, NumberBytes(iLevel))
     End Function
 
     Private Function Send(ByVal byAddress As Byte, ByVal cCommand As Char, ByVal ParamArray aFields As Byte()()) As V15NetError
@@ -145,11 +145,11 @@ Public Class V15NetworkClass
         oStream = Nothing
     End Sub
 
-    Private Shared Function Name(ByVal sName As String) As Byte()
+    Private Shared Function NameBytes(ByVal sName As String) As Byte()
         Return New Byte() {sName.Length}.Concat(oLatin1.GetBytes(sName)).ToArray()
     End Function
 
-    Private Shared Function Number(ByVal iValue As Integer) As Byte()
+    Private Shared Function NumberBytes(ByVal iValue As Integer) As Byte()
         Return BitConverter.GetBytes(IPAddress.HostToNetworkOrder(iValue))
     End Function
 End Class
