@@ -132,8 +132,6 @@ Public Class V15NetworkClass
             Dim oSocketError = TryCast(ex.InnerException, SocketException)
             If oSocketError IsNot Nothing AndAlso (oSocketError.SocketErrorCode = SocketError.TimedOut OrElse oSocketError.SocketErrorCode = SocketError.WouldBlock) Then Return V15NetError.NO_ANSWER
             Return V15NetError.LINK_CLOSED
-        Catch ex As ObjectDisposedException
-            Return V15NetError.LINK_CLOSED
         End Try
     End Function
 
