@@ -46,8 +46,13 @@ Public Class V15DigitControl
         If radioDirect.Checked = True Then
             '  Directly connected, enter in baud and com port here
 
-            sCOM = Convert.ToInt16(NetworkProperties.cmbCOM.Text)
-            iBaud = Convert.ToInt32(NetworkProperties.cmbBaud.Text)
+            Try
+                sCOM = Convert.ToInt16(NetworkProperties.cmbCOM.Text)
+                iBaud = Convert.ToInt32(NetworkProperties.cmbBaud.Text)
+            Catch ex As Exception
+                MessageBox.Show("Please enter a valid COM port and baud rate.")
+                Exit Sub
+            End Try
 
             ' Configure must come before Connect. Each step stops at its first error, so the
             ' command buttons stay disabled unless both succeed.
@@ -78,7 +83,12 @@ Public Class V15DigitControl
             ' 1. entrer the IP address and the port number here
             sIPAddress = NetworkProperties.txtIPAddress.Text
             ' The port must fit a Short, which means values up to 32767.
-            iPort = Convert.ToInt16(NetworkProperties.txtSocketPort.Text)
+            Try
+                iPort = Convert.ToInt16(NetworkProperties.txtSocketPort.Text)
+            Catch ex As Exception
+                MessageBox.Show("Please enter a valid socket port.")
+                Exit Sub
+            End Try
 
             iError = iNet.ConfigureRemote(sIPAddress, iPort, 1000)
             If Not (iError = V15NetError.NO_ERROR) Then

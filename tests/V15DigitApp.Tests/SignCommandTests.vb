@@ -108,6 +108,18 @@ Public Class SignCommandTests
     End Sub
 
     <Fact>
+    Public Sub BadSocketPortOrComPortConnectsNothing()
+        ConnectRemote(oMain, "1", iPort)
+        Click(oMain.btnDisconnect)
+        Setup.txtSocketPort.Text = "40000"
+        Assert.Equal("Please enter a valid socket port.", Click(oMain.btnConnect))
+        oMain.radioDirect.Checked = True
+        Setup.cmbCOM.Text = ""
+        Assert.Equal("Please enter a valid COM port and baud rate.", Click(oMain.btnConnect))
+        Assert.False(oMain.btnDisconnect.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub PortWithoutSignShowsError()
         Dim oFree As New TcpListener(IPAddress.Loopback, iPort + 1)
         oFree.Start()
